@@ -595,9 +595,9 @@ Public Class Form1
         Else
             intRes = intFishing
             If flgFishhook = True Then
-                ' Every idle caller passes the full no-hook duration, so the hook halves it here;
-                ' intFishing * 90000 is always even, so the halving is exact.
-                intMillisecond = CInt(intMillisecond / 2)
+                ' Every idle caller passes the full no-hook duration, so the hook halves it here,
+                ' rounding an odd count up first as btnStart_Click does: 5 baits show 270000 ms.
+                intMillisecond = CInt((intMillisecond + IIf(intFishing Mod 2 = 1, 1000 * intOnesTime, 0)) / 2)
             End If
         End If
         Dim intHour, intMinute, intSecond As Integer
