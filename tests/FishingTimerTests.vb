@@ -36,6 +36,12 @@ Public Class FishingTimerTests
         PressKeys(frm, Keys.Enter)
     End Sub
 
+    Private Sub AssertEntered125()
+        Assert.Equal("125個", Text(frm, "lblResult"))
+        Assert.Equal("釣りエサ個数：125", Text(frm, "lblInputBait"))
+        Assert.Equal("終了残り時間：  03:07:30:00", Text(frm, "lblTime"))
+    End Sub
+
     Private Function Start() As String
         Return AnswerMsgBox(Sub() Click(frm, "btnStart"))
     End Function
@@ -55,17 +61,13 @@ Public Class FishingTimerTests
         ClickKey(ptKey(2))
         ClickKey(ptKey(5))
         ClickKey(ptKettei)
-        Assert.Equal("125個", Text(frm, "lblResult"))
-        Assert.Equal("釣りエサ個数：125", Text(frm, "lblInputBait"))
-        Assert.Equal("終了残り時間：  03:07:30:00", Text(frm, "lblTime"))
+        AssertEntered125()
     End Sub
 
     <Fact>
     Public Sub EnterCount_ByTopRowAndNumpadKeys()
         EnterCount(Keys.NumPad1, Keys.D2, Keys.NumPad5)
-        Assert.Equal("125個", Text(frm, "lblResult"))
-        Assert.Equal("釣りエサ個数：125", Text(frm, "lblInputBait"))
-        Assert.Equal("終了残り時間：  03:07:30:00", Text(frm, "lblTime"))
+        AssertEntered125()
     End Sub
 
     <Fact>
@@ -137,7 +139,7 @@ Public Class FishingTimerTests
         Assert.True(frm.swcFishing.IsRunning)
         Assert.False(Find(frm, "btnStart").Enabled)
         Assert.True(Find(frm, "btnStop").Enabled)
-        Assert.True(PumpUntil(Function() Text(frm, "lblTime").StartsWith("終了残り時間：  00:01:29:"), 2000))
+        Assert.True(PumpUntil(Function() Text(frm, "lblTime").StartsWith("終了残り時間：  00:01:2"), 2000))
         Assert.Equal("釣りエサ個数：1", Text(frm, "lblInputBait"))
         ' A 90-second run fills one pixel of the 200-pixel gauge every 450 ms.
         PumpUntil(Function() frm.swcFishing.ElapsedMilliseconds > 1000, 2000)

@@ -31,6 +31,7 @@ Public Class PetDbTests
             For Each intPet As Integer In {110, 120, 150}
                 Insert(conn, "PET_CHART", intPet, 100)
             Next
+            Insert(conn, "PET_CHART", 200, 500)
             Insert(conn, "PET_HINT", 100, "レベル10で進化")
             Dim items(,) As Object = {{1, "炎の石"}, {2, "竜の牙"}, {3, "氷の石"}, {30, "スクロールA"},
                                       {11, "I1"}, {12, "I2"}, {13, "I3"}, {14, "I4"}, {15, "I5"}, {16, "I6"}, {17, "I7"}}
@@ -92,6 +93,11 @@ Public Class PetDbTests
         CType(Find(frm, strList), ListBox).SelectedItem = strPet
     End Sub
 
+    Private Sub ChooseFireDragon()
+        Choose("lstPetTo", "ドラゴン")
+        Choose("lstPetTo", "ファイアドラゴン")
+    End Sub
+
     Private Function Cells(ByVal strGrid As String) As String()()
         Return CType(Find(frm, strGrid), DataGridView).Rows.Cast(Of DataGridViewRow).Select(
             Function(row) row.Cells.Cast(Of DataGridViewCell).Select(Function(cell) CStr(cell.FormattedValue)).ToArray()).ToArray()
@@ -143,21 +149,20 @@ Public Class PetDbTests
         Assert.Equal("ドラゴンからの通常進化で稀にレア進化します。アイスドラゴン・ファイアドラゴンの進化ヒントと、進化例をチェックしてください。", Text(frm, "lblHint"))
         Choose("lstPetFrom", "ドラゴン")
         Choose("lstPetFrom", "クリア")
-        Choose("lstPetTo", "イヌ")
+        Choose("lstPetTo", "ネコ")
+        Assert.Equal({"ヘビ"}, Items("lstPetFrom"))
         Assert.Equal("", Text(frm, "lblHint"))
     End Sub
 
     <Fact>
     Public Sub RequiredItems_ListTheItemNames()
-        Choose("lstPetTo", "ドラゴン")
-        Choose("lstPetTo", "ファイアドラゴン")
+        ChooseFireDragon()
         Assert.Equal({New String() {"炎の石"}, New String() {"竜の牙"}}, Cells("grdDemandItem"))
     End Sub
 
     <Fact>
     Public Sub Status_ShowsTheFirstCapacityAndEachGrowthStep()
-        Choose("lstPetTo", "ドラゴン")
-        Choose("lstPetTo", "ファイアドラゴン")
+        ChooseFireDragon()
         Assert.Equal({New String() {"10", "100", "無名"}}, Cells("grdCapacity"))
         Assert.Equal({New String() {"+ 1", "11", "12", "13", "14", "15", "16", "17", "12 %"},
                       New String() {"+ 2", "21", "22", "23", "24", "25", "26", "27", ""}}, Cells("grdStatus"))
@@ -165,8 +170,7 @@ Public Class PetDbTests
 
     <Fact>
     Public Sub SuccessExamples_PutFiveItemsToARow()
-        Choose("lstPetTo", "ドラゴン")
-        Choose("lstPetTo", "ファイアドラゴン")
+        ChooseFireDragon()
         Dim strHtml As String = CStr(CallPrivate(frm, "CreateSuccessHTMLTable"))
         Assert.Contains("前1", strHtml)
         Assert.Contains("後2", strHtml)
@@ -178,8 +182,7 @@ Public Class PetDbTests
 
     <Fact>
     Public Sub Scrolls_ShowTheirMaterialsAndDrops()
-        Choose("lstPetTo", "ドラゴン")
-        Choose("lstPetTo", "ファイアドラゴン")
+        ChooseFireDragon()
         Dim strHtml As String = CStr(CallPrivate(frm, "CreateScrollHTMLTable"))
         Assert.Contains(">スクロールA</td>", strHtml)
         Assert.Contains("レベル5", strHtml)

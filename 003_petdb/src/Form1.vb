@@ -407,9 +407,9 @@ Public Class Form1
 
                 '' レア進化先を言ってる状態の時、場合分けを行わない
 
-                If intPetID \ 100 * 100 <> intPetID And intPetID <> 0 Then
+                If (intPetID \ 100) * 100 <> intPetID And intPetID <> 0 Then
                     ' Only for IDs that are neither 0 nor a multiple of 100. Integer division
-                    ' gives 250 \ 100 * 100 = 200, which differs from 250, so 250 gets the
+                    ' gives (250 \ 100) * 100 = 200, which differs from 250, so 250 gets the
                     ' generated hint, while 300 does not.
                     lblHint.Text = getRare()
                 End If
