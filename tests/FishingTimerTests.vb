@@ -18,10 +18,8 @@ Public Class FishingTimerTests
         frm.Dispose()
     End Sub
 
-    ' Load turns ShowInTaskbar off, and Mono gives the form a new window for it, leaving the
-    ' first one behind to fail once the form is disposed. Off before Show, it stays one window.
     Private Shared Function Started() As fishingtimer.Form1
-        Dim frmNew As New fishingtimer.Form1() With {.ShowInTaskbar = False}
+        Dim frmNew As New fishingtimer.Form1()
         frmNew.Show()
         frmNew.Activate()
         Return frmNew
@@ -108,11 +106,13 @@ Public Class FishingTimerTests
     Public Sub Fishhook_TogglesAndHalvesTheTime_RoundingAnOddCountUp()
         EnterCount(Keys.D1, Keys.D2, Keys.D5)
         Click(frm, "btnFishhook")
-        Assert.True(Find(frm, "lblTsuribari").Visible)
-        Assert.Equal("黄金の釣り針使用中", Text(frm, "lblTsuribari"))
+        Dim lblTsuribari As Control = Find(frm, "lblTsuribari")
+        Assert.True(lblTsuribari.Visible)
+        Assert.Equal(lblTsuribari.BackColor, Pixel(frm, lblTsuribari.Left + 1, lblTsuribari.Top + 1))
+        Assert.Equal("黄金の釣り針使用中", lblTsuribari.Text)
         Assert.Equal("終了残り時間：  01:34:30:00", Text(frm, "lblTime"))
         Click(frm, "btnFishhook")
-        Assert.False(Find(frm, "lblTsuribari").Visible)
+        Assert.False(lblTsuribari.Visible)
         Assert.Equal("終了残り時間：  03:07:30:00", Text(frm, "lblTime"))
     End Sub
 
