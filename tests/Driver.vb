@@ -26,6 +26,16 @@ Module Driver
         CallPrivate(target, "On" & strEvent, e)
     End Sub
 
+    ''' <summary>
+    ''' Creates a form of the given type and shows it, as the program's start does.
+    ''' </summary>
+    Public Function Shown(Of T As {Form, New})() As T
+        Dim frmNew As New T()
+        frmNew.Show()
+        frmNew.Activate()
+        Return frmNew
+    End Function
+
     Public Function Find(ByVal frm As Form, ByVal strControl As String) As Control
         Return frm.Controls.Find(strControl, True)(0)
     End Function

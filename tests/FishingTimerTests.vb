@@ -12,18 +12,11 @@ Public Class FishingTimerTests
     Private Shared ReadOnly colKey As Color = Color.FromArgb(255, 255, 255)
     Private Shared ReadOnly colKeyPushed As Color = Color.FromArgb(170, 170, 170)
 
-    Private frm As fishingtimer.Form1 = Started()
+    Private frm As fishingtimer.Form1 = Shown(Of fishingtimer.Form1)()
 
     Public Sub Dispose() Implements IDisposable.Dispose
         frm.Dispose()
     End Sub
-
-    Private Shared Function Started() As fishingtimer.Form1
-        Dim frmNew As New fishingtimer.Form1()
-        frmNew.Show()
-        frmNew.Activate()
-        Return frmNew
-    End Function
 
     Private Sub ClickKey(ByVal pt As Point)
         MouseDownAt(frm, pt.X, pt.Y)
@@ -195,7 +188,7 @@ Public Class FishingTimerTests
     Public Sub ContextMenuCloseAndEscape_CloseTheWindow()
         ClickMenu(frm, "終了")
         Assert.True(frm.IsDisposed)
-        frm = Started()
+        frm = Shown(Of fishingtimer.Form1)()
         PressKeys(frm, Keys.Escape)
         Assert.True(frm.IsDisposed)
     End Sub

@@ -3,12 +3,7 @@ Imports Xunit
 Public Class ImadokoTests
     Implements IDisposable
 
-    Private frm As New imadoko.Form1()
-
-    Public Sub New()
-        frm.Show()
-        frm.Activate()
-    End Sub
+    Private frm As imadoko.Form1 = Shown(Of imadoko.Form1)()
 
     Public Sub Dispose() Implements IDisposable.Dispose
         frm.Dispose()

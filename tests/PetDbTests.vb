@@ -62,9 +62,7 @@ Public Class PetDbTests
             Insert(conn, "SCROLL_MONSTER", 30, 5, 9003, 1)
         End Using
         Environment.CurrentDirectory = strDir
-        frm = New petdb.Form1()
-        frm.Show()
-        frm.Activate()
+        frm = Shown(Of petdb.Form1)()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
