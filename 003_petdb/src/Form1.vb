@@ -125,6 +125,7 @@ Public Class Form1
         g.Dispose()
 
         buffer.Dispose()
+        mainBuffer.Dispose()
     End Sub
 
     ''' <summary>
@@ -776,11 +777,11 @@ Public Class Form1
 
                 strRet += "  </tr>" & vbCrLf
 
-                strRet += "  </tr>" & vbCrLf
+                strRet += "  <tr>" & vbCrLf
 
                 strRet += "    <td class='koumoku1' nowrap>材料</td>" & vbCrLf
                 strRet += "    <td class='sellcolor1' colspan='7'>" & CreateScrollHTMLTableItemList(reader.Item("ITEM_ID"), reader.Item("USER_LEVEL")) & "</td>" & vbCrLf
-                strRet += "  <tr>" & vbCrLf
+                strRet += "  </tr>" & vbCrLf
 
                 strRet += "</table>" & vbCrLf
                 int = int + 1
