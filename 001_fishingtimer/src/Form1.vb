@@ -4,7 +4,7 @@ Public Class Form1
     '*　フィールドメンバ
     '*****************************************
     Private Sub Fishing_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
-        My.Computer.Audio.Play(My.Resources.SoundWindowClose, AudioPlayMode.Background)
+        My.Computer.Audio.Play(My.Resources.SoundWindowClose, AudioPlayMode.WaitToComplete)
     End Sub
     '-----------------------------------------------
     '　表示設定　等
@@ -405,7 +405,9 @@ Public Class Form1
         ' Bitmap.Clone needs a rectangle inside the bitmap, so a zero height, or one past the bar
         ' when elapsed time runs over the interval before the end tick, is not drawn.
         If rsPic.Height > 0 And bmpBaitBar(2).Height >= rsPic.Height Then
-            g.DrawImage(bmpBaitBar(2).Clone(rsPic, Imaging.PixelFormat.DontCare), 10, 3)
+            Dim bmpGauge As Bitmap = bmpBaitBar(2).Clone(rsPic, Imaging.PixelFormat.DontCare)
+            g.DrawImage(bmpGauge, 10, 3)
+            bmpGauge.Dispose()
         End If
         g.DrawImage(FishBmpBase, 0, 0)
         g.DrawImage(FishBmpPad, 233, 135)
@@ -430,6 +432,7 @@ Public Class Form1
         g_def.DrawImage(bmpStub, 0, 0)
         g_def.Dispose()
         g.Dispose()
+        bmpStub.Dispose()
     End Sub
 #End Region
 
@@ -478,7 +481,16 @@ Public Class Form1
             intDigit = 3
             lblResult.Text = intInput(3).ToString + intInput(2).ToString + intInput(1).ToString + "個"
         End If
-        My.Computer.Audio.Play(My.Resources.SoundInput, AudioPlayMode.Background)
+        If intNum >= 14 Then
+            ' Enter and Clear send the next digit back to the hundreds place, so 4 to 9 are drawn
+            ' pressed again.
+            For intKey As Integer = 4 To 9
+                imgButton(intKey) = False
+            Next
+            DrawLoopImage()
+        End If
+        ' Enter has played its own sound, which another Play would cut off.
+        If intNum <> 14 Then My.Computer.Audio.Play(My.Resources.SoundInput, AudioPlayMode.Background)
     End Sub
     ''' <summary>
     ''' Repeats the guards of ButtonOn, so a release is refused in the same cases as the press.
@@ -603,11 +615,12 @@ Public Class Form1
         Dim intHour, intMinute, intSecond As Integer
         Dim dtmFishing As Date
         ' While running, a partly used 90-second block adds one to the shown count: 250 s left
-        ' gives 250 \ 90 = 2 with 70 s over, so 3. When idle the entered count is shown as it is.
+        ' gives 250 \ 90 = 2 with 70 s over, so 3. With the hook it adds two, as btnStop_Click
+        ' counts it. When idle the entered count is shown as it is.
         If (intMillisecond \ 1000) Mod intOnesTime = 0 Or swcFishing.IsRunning = False Then
             lblInputBait.Text = "釣りエサ個数：" & intRes.ToString
         Else
-            lblInputBait.Text = "釣りエサ個数：" & (intRes + 1).ToString
+            lblInputBait.Text = "釣りエサ個数：" & (intRes + IIf(flgFishhook = True, 2, 1)).ToString
         End If
         ' Only day of month, hour and minute are shown, so a run that passes midnight shows the
         ' next day's number.
@@ -674,6 +687,8 @@ Public Class Form1
         swcFishing.Reset()
         ' Zero makes Start refuse until a new count is entered with Enter.
         intFishing = 0
+        btnStart.Enabled = True         '開始ボタン有効
+        btnStop.Enabled = False          '停止ボタン停止
         'アラーム
         My.Computer.Audio.Play(My.Resources.SoundFishingAlarm, AudioPlayMode.Background)
     End Sub

@@ -24,8 +24,8 @@ Public Class Form1
     End Sub
 
     Private Sub Imadoko_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
-        ' Background mode returns at once, so disposal does not wait for the sound.
-        My.Computer.Audio.Play(My.Resources.close, AudioPlayMode.Background)
+        ' The program ends once the form is disposed, so disposal waits for the sound to finish.
+        My.Computer.Audio.Play(My.Resources.close, AudioPlayMode.WaitToComplete)
     End Sub
 
     Private Sub mnuTopmost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTopmost.Click
