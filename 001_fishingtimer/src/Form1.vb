@@ -270,29 +270,29 @@ Public Class Form1
         ' These bounds must match the drawing positions in DrawLoopImage and are repeated in
         ' MouseMove and MouseUp. Edges are inclusive, so each digit button covers 27 by 27 pixels;
         ' 0, Clear and Enter are wider.
-        If now_x >= 242 And now_y >= 241 And now_x <= (340) And now_y <= ((241) + intHbutton) Then        '0ボタン
+        If now_x >= 242 And now_y >= 241 And now_x <= 340 And now_y <= 241 + intHbutton Then        '0ボタン
             btn_result = 0
-        ElseIf now_x >= (242) And now_y >= (209) And now_x <= (((242) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '1ボタン
+        ElseIf now_x >= 242 And now_y >= 209 And now_x <= 242 + intWbutton And now_y <= 209 + intHbutton Then    '1ボタン
             btn_result = 1
-        ElseIf now_x >= (279) And now_y >= (209) And now_x <= (((279) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '2ボタン
+        ElseIf now_x >= 279 And now_y >= 209 And now_x <= 279 + intWbutton And now_y <= 209 + intHbutton Then    '2ボタン
             btn_result = 2
-        ElseIf now_x >= (314) And now_y >= (209) And now_x <= (((314) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '3ボタン
+        ElseIf now_x >= 314 And now_y >= 209 And now_x <= 314 + intWbutton And now_y <= 209 + intHbutton Then    '3ボタン
             btn_result = 3
-        ElseIf now_x >= (242) And now_y >= (177) And now_x <= (((242) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '4ボタン
+        ElseIf now_x >= 242 And now_y >= 177 And now_x <= 242 + intWbutton And now_y <= 177 + intHbutton Then    '4ボタン
             btn_result = 4
-        ElseIf now_x >= (279) And now_y >= (177) And now_x <= (((279) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '5ボタン
+        ElseIf now_x >= 279 And now_y >= 177 And now_x <= 279 + intWbutton And now_y <= 177 + intHbutton Then    '5ボタン
             btn_result = 5
-        ElseIf now_x >= (314) And now_y >= (177) And now_x <= (((314) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '6ボタン
+        ElseIf now_x >= 314 And now_y >= 177 And now_x <= 314 + intWbutton And now_y <= 177 + intHbutton Then    '6ボタン
             btn_result = 6
-        ElseIf now_x >= (242) And now_y >= (145) And now_x <= (((242) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '7ボタン
+        ElseIf now_x >= 242 And now_y >= 145 And now_x <= 242 + intWbutton And now_y <= 145 + intHbutton Then    '7ボタン
             btn_result = 7
-        ElseIf now_x >= (279) And now_y >= (145) And now_x <= (((279) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '8ボタン
+        ElseIf now_x >= 279 And now_y >= 145 And now_x <= 279 + intWbutton And now_y <= 145 + intHbutton Then    '8ボタン
             btn_result = 8
-        ElseIf now_x >= (314) And now_y >= (145) And now_x <= (((314) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '9ボタン
+        ElseIf now_x >= 314 And now_y >= 145 And now_x <= 314 + intWbutton And now_y <= 145 + intHbutton Then    '9ボタン
             btn_result = 9
-        ElseIf now_x >= (358) And now_y >= (209) And now_x <= ((445)) And now_y <= ((209) + intHbutton) Then                    'クリア
+        ElseIf now_x >= 358 And now_y >= 209 And now_x <= 445 And now_y <= 209 + intHbutton Then                    'クリア
             btn_result = 16
-        ElseIf now_x >= (358) And now_y >= (241) And now_x <= ((445)) And now_y <= ((241) + intHbutton) Then                    '決定
+        ElseIf now_x >= 358 And now_y >= 241 And now_x <= 445 And now_y <= 241 + intHbutton Then                    '決定
             btn_result = 14
         End If
         If btn_result <> 999 Then
@@ -308,29 +308,29 @@ Public Class Form1
         Dim now_x As Integer = sett_pos.X
         Dim now_y As Integer = sett_pos.Y
         Dim btn_result As Integer = 999
-        If now_x >= 242 And now_y >= 241 And now_x <= (340) And now_y <= ((241) + intHbutton) Then        '0ボタン
+        If now_x >= 242 And now_y >= 241 And now_x <= 340 And now_y <= 241 + intHbutton Then        '0ボタン
             btn_result = 0
-        ElseIf now_x >= (242) And now_y >= (209) And now_x <= (((242) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '1ボタン
+        ElseIf now_x >= 242 And now_y >= 209 And now_x <= 242 + intWbutton And now_y <= 209 + intHbutton Then    '1ボタン
             btn_result = 1
-        ElseIf now_x >= (279) And now_y >= (209) And now_x <= (((279) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '2ボタン
+        ElseIf now_x >= 279 And now_y >= 209 And now_x <= 279 + intWbutton And now_y <= 209 + intHbutton Then    '2ボタン
             btn_result = 2
-        ElseIf now_x >= (314) And now_y >= (209) And now_x <= (((314) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '3ボタン
+        ElseIf now_x >= 314 And now_y >= 209 And now_x <= 314 + intWbutton And now_y <= 209 + intHbutton Then    '3ボタン
             btn_result = 3
-        ElseIf now_x >= (242) And now_y >= (177) And now_x <= (((242) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '4ボタン
+        ElseIf now_x >= 242 And now_y >= 177 And now_x <= 242 + intWbutton And now_y <= 177 + intHbutton Then    '4ボタン
             btn_result = 4
-        ElseIf now_x >= (279) And now_y >= (177) And now_x <= (((279) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '5ボタン
+        ElseIf now_x >= 279 And now_y >= 177 And now_x <= 279 + intWbutton And now_y <= 177 + intHbutton Then    '5ボタン
             btn_result = 5
-        ElseIf now_x >= (314) And now_y >= (177) And now_x <= (((314) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '6ボタン
+        ElseIf now_x >= 314 And now_y >= 177 And now_x <= 314 + intWbutton And now_y <= 177 + intHbutton Then    '6ボタン
             btn_result = 6
-        ElseIf now_x >= (242) And now_y >= (145) And now_x <= (((242) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '7ボタン
+        ElseIf now_x >= 242 And now_y >= 145 And now_x <= 242 + intWbutton And now_y <= 145 + intHbutton Then    '7ボタン
             btn_result = 7
-        ElseIf now_x >= (279) And now_y >= (145) And now_x <= (((279) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '8ボタン
+        ElseIf now_x >= 279 And now_y >= 145 And now_x <= 279 + intWbutton And now_y <= 145 + intHbutton Then    '8ボタン
             btn_result = 8
-        ElseIf now_x >= (314) And now_y >= (145) And now_x <= (((314) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '9ボタン
+        ElseIf now_x >= 314 And now_y >= 145 And now_x <= 314 + intWbutton And now_y <= 145 + intHbutton Then    '9ボタン
             btn_result = 9
-        ElseIf now_x >= (358) And now_y >= (209) And now_x <= ((445)) And now_y <= ((209) + intHbutton) Then                    'クリア
+        ElseIf now_x >= 358 And now_y >= 209 And now_x <= 445 And now_y <= 209 + intHbutton Then                    'クリア
             btn_result = 16
-        ElseIf now_x >= (358) And now_y >= (241) And now_x <= ((445)) And now_y <= ((241) + intHbutton) Then                    '決定
+        ElseIf now_x >= 358 And now_y >= 241 And now_x <= 445 And now_y <= 241 + intHbutton Then                    '決定
             btn_result = 14
         End If
         If btn_result <> 999 Then
@@ -348,29 +348,29 @@ Public Class Form1
         Dim now_x As Integer = sett_pos.X
         Dim now_y As Integer = sett_pos.Y
         Dim btn_result As Integer = 999
-        If now_x >= 242 And now_y >= 241 And now_x <= (340) And now_y <= ((241) + intHbutton) Then        '0ボタン
+        If now_x >= 242 And now_y >= 241 And now_x <= 340 And now_y <= 241 + intHbutton Then        '0ボタン
             btn_result = 0
-        ElseIf now_x >= (242) And now_y >= (209) And now_x <= (((242) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '1ボタン
+        ElseIf now_x >= 242 And now_y >= 209 And now_x <= 242 + intWbutton And now_y <= 209 + intHbutton Then    '1ボタン
             btn_result = 1
-        ElseIf now_x >= (279) And now_y >= (209) And now_x <= (((279) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '2ボタン
+        ElseIf now_x >= 279 And now_y >= 209 And now_x <= 279 + intWbutton And now_y <= 209 + intHbutton Then    '2ボタン
             btn_result = 2
-        ElseIf now_x >= (314) And now_y >= (209) And now_x <= (((314) + intWbutton)) And now_y <= ((209) + intHbutton) Then    '3ボタン
+        ElseIf now_x >= 314 And now_y >= 209 And now_x <= 314 + intWbutton And now_y <= 209 + intHbutton Then    '3ボタン
             btn_result = 3
-        ElseIf now_x >= (242) And now_y >= (177) And now_x <= (((242) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '4ボタン
+        ElseIf now_x >= 242 And now_y >= 177 And now_x <= 242 + intWbutton And now_y <= 177 + intHbutton Then    '4ボタン
             btn_result = 4
-        ElseIf now_x >= (279) And now_y >= (177) And now_x <= (((279) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '5ボタン
+        ElseIf now_x >= 279 And now_y >= 177 And now_x <= 279 + intWbutton And now_y <= 177 + intHbutton Then    '5ボタン
             btn_result = 5
-        ElseIf now_x >= (314) And now_y >= (177) And now_x <= (((314) + intWbutton)) And now_y <= ((177) + intHbutton) Then    '6ボタン
+        ElseIf now_x >= 314 And now_y >= 177 And now_x <= 314 + intWbutton And now_y <= 177 + intHbutton Then    '6ボタン
             btn_result = 6
-        ElseIf now_x >= (242) And now_y >= (145) And now_x <= (((242) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '7ボタン
+        ElseIf now_x >= 242 And now_y >= 145 And now_x <= 242 + intWbutton And now_y <= 145 + intHbutton Then    '7ボタン
             btn_result = 7
-        ElseIf now_x >= (279) And now_y >= (145) And now_x <= (((279) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '8ボタン
+        ElseIf now_x >= 279 And now_y >= 145 And now_x <= 279 + intWbutton And now_y <= 145 + intHbutton Then    '8ボタン
             btn_result = 8
-        ElseIf now_x >= (314) And now_y >= (145) And now_x <= (((314) + intWbutton)) And now_y <= ((145) + intHbutton) Then    '9ボタン
+        ElseIf now_x >= 314 And now_y >= 145 And now_x <= 314 + intWbutton And now_y <= 145 + intHbutton Then    '9ボタン
             btn_result = 9
-        ElseIf now_x >= (358) And now_y >= (209) And now_x <= ((445)) And now_y <= ((209) + intHbutton) Then                    'クリア
+        ElseIf now_x >= 358 And now_y >= 209 And now_x <= 445 And now_y <= 209 + intHbutton Then                    'クリア
             btn_result = 16
-        ElseIf now_x >= (358) And now_y >= (241) And now_x <= ((445)) And now_y <= ((241) + intHbutton) Then                    '決定
+        ElseIf now_x >= 358 And now_y >= 241 And now_x <= 445 And now_y <= 241 + intHbutton Then                    '決定
             btn_result = 14
         End If
         If btn_result <> 999 Then
