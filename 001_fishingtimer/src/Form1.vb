@@ -198,11 +198,10 @@ Public Class Form1
         FishBmpPad = My.Resources.fish_input_table
 
         '入力領域初期化
-        Dim intTmp As Integer = intFishing
         ' Splits the count into three digits, for example 125 into 1, 2 and 5.
-        intInput(3) = intTmp \ 100
-        intInput(2) = (intTmp - intInput(3) * 100) \ 10
-        intInput(1) = intTmp Mod 10
+        intInput(3) = intFishing \ 100
+        intInput(2) = (intFishing - intInput(3) * 100) \ 10
+        intInput(1) = intFishing Mod 10
         lblResult.Text = intInput(3).ToString + intInput(2).ToString + intInput(1).ToString + "個"
         'ボタン画像（start-stop）
         btnStart.Image = My.Resources.fish_start
@@ -215,13 +214,13 @@ Public Class Form1
             tmrDisp.Start()                         '表示タイマー実行
             ' A stopwatch already running at load means the form is shown mid-run, so the bait
             ' count is rebuilt from the time left, in hundredths of a second.
-            Dim lngRemaining As Integer = CInt((tmrFishing.Interval - swcFishing.ElapsedMilliseconds) \ 10)
+            Dim intRemaining As Integer = CInt((tmrFishing.Interval - swcFishing.ElapsedMilliseconds) \ 10)
             If flgFishhook = True Then
                 '釣り針使用中の場合
-                intFishing = CInt(((lngRemaining / 100) \ intOnesTime + 1) * 2)
+                intFishing = CInt(((intRemaining / 100) \ intOnesTime + 1) * 2)
             Else
                 ' Adds one for the partly used block: 200 s left gives 200 \ 90 + 1 = 3.
-                intFishing = CInt((lngRemaining / 100) \ intOnesTime + 1)
+                intFishing = CInt((intRemaining / 100) \ intOnesTime + 1)
             End If
             PutDisp(intFishing * 1000 * intOnesTime)
         Else
@@ -385,10 +384,10 @@ Public Class Form1
     '*****************************************
     Private Sub DrawLoopImage()
         '画面生成
-        Dim bmpStub As New Bitmap(FishBmpBase.Width, FishBmpBase.Height)
+        Dim bmpBuffer As New Bitmap(FishBmpBase.Width, FishBmpBase.Height)
         ' Everything is composed on an off-screen bitmap and copied to the form in one DrawImage
         ' call, so the window never shows a half-drawn frame.
-        Dim g As Graphics = Graphics.FromImage(bmpStub)
+        Dim g As Graphics = Graphics.FromImage(bmpBuffer)
         Dim g_def As Graphics
         'エサメーター
         Dim rsPic As Rectangle
@@ -399,8 +398,8 @@ Public Class Form1
         ' bar gives 100 pixels. It is zero when idle, since the stopwatch is reset whenever a run
         ' ends.
         rsPic.Height = CInt((swcFishing.ElapsedMilliseconds / tmrFishing.Interval) * bmpBaitBar(2).Height)
-        ' The gauge is drawn before the base image at 378, which goes over it, so the gauge shows
-        ' only where the base image lets it through.
+        ' The gauge is drawn before the base image, which goes over it, so the gauge shows only
+        ' where the base image lets it through.
         g.DrawImage(bmpBaitBar(1), 10, 3)
         ' Bitmap.Clone needs a rectangle inside the bitmap, so a zero height, or one past the bar
         ' when elapsed time runs over the interval before the end tick, is not drawn.
@@ -429,10 +428,10 @@ Public Class Form1
 
         '上書　実行
         g_def = CreateGraphics()
-        g_def.DrawImage(bmpStub, 0, 0)
+        g_def.DrawImage(bmpBuffer, 0, 0)
         g_def.Dispose()
         g.Dispose()
-        bmpStub.Dispose()
+        bmpBuffer.Dispose()
     End Sub
 #End Region
 
@@ -463,13 +462,9 @@ Public Class Form1
         ElseIf intNum = 14 Then
             ' Digits become a count only here, so Start sees typed digits only after Enter: 1, 2,
             ' 5 gives 125.
-            Dim i As Integer = 0
-            i += (intInput(3) * 100)
-            i += (intInput(2) * 10)
-            i += (intInput(1) * 1)
-            intFishing = i
+            intFishing = intInput(3) * 100 + intInput(2) * 10 + intInput(1)
             My.Computer.Audio.Play(My.Resources.SoundInputSubmit, AudioPlayMode.Background)
-            PutDisp(CInt(intFishing * 1000 * intOnesTime))
+            PutDisp(intFishing * 1000 * intOnesTime)
             ' The next digit goes back to the hundreds place; intInput keeps the old digits until
             ' they are overwritten.
             intDigit = 3
@@ -495,7 +490,7 @@ Public Class Form1
     ''' <summary>
     ''' Repeats the guards of ButtonOn, so a release is refused in the same cases as the press.
     ''' </summary>
-    Private Sub ButtonOff(ByVal intNum As Object)
+    Private Sub ButtonOff(ByVal intNum As Integer)
         If swcFishing.IsRunning = True Then Exit Sub
         If intDigit = 3 And intNum >= 4 And intNum <= 9 Then
             '1桁目には数字04-09は入れれない（00-03のみいける)
@@ -557,7 +552,7 @@ Public Class Form1
         Else
             ' Full duration in milliseconds: 10 baits give 900000 ms, and 300, the input maximum,
             ' give 27000000 ms, which fits the Integer Interval.
-            tmrFishing.Interval = CInt((intFishing * intOnesTime * 1000))  'Timer値設定（釣り回数×基本秒数の1000倍）(通常)
+            tmrFishing.Interval = intFishing * intOnesTime * 1000  'Timer値設定（釣り回数×基本秒数の1000倍）(通常)
         End If
         ' The stopwatch supplies elapsed time for the display and gauge, and tmrFishing fires at
         ' the end; both start together so they agree.
@@ -566,22 +561,22 @@ Public Class Form1
         My.Computer.Audio.Play(My.Resources.SoundFishingStart, AudioPlayMode.Background)
     End Sub
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
-        ' Remaining time is read before the stopwatch is reset at 510, because Reset zeroes
-        ' ElapsedMilliseconds. lngRemaining is in hundredths of a second, so lngRemaining / 100
+        ' Remaining time is read before the stopwatch is reset below, because Reset zeroes
+        ' ElapsedMilliseconds. intRemaining is in hundredths of a second, so intRemaining / 100
         ' gives seconds.
-        Dim lngRemaining As Integer = CInt((tmrFishing.Interval - swcFishing.ElapsedMilliseconds) \ 10)
+        Dim intRemaining As Integer = CInt((tmrFishing.Interval - swcFishing.ElapsedMilliseconds) \ 10)
         If flgFishhook = True Then
             ' With the hook each 90-second block covers two baits, so the block count plus one is
             ' doubled and the result is always even. 100 s left gives (1 + 1) * 2 = 4.
-            intFishing = CInt(((lngRemaining / 100) \ intOnesTime + 1) * 2)
+            intFishing = CInt(((intRemaining / 100) \ intOnesTime + 1) * 2)
         Else
             ' Seconds are rounded to a whole number, and a partly used 90-second block counts as a
             ' whole bait. 200 s left gives 200 \ 90 = 2 with 20 s over, so 3 baits; 180 s left
             ' gives exactly 2.
-            If CInt(lngRemaining / 100) Mod intOnesTime = 0 Then
-                intFishing = CInt((lngRemaining / 100) \ intOnesTime)
+            If CInt(intRemaining / 100) Mod intOnesTime = 0 Then
+                intFishing = CInt((intRemaining / 100) \ intOnesTime)
             Else
-                intFishing = CInt((lngRemaining / 100) \ intOnesTime + 1)
+                intFishing = CInt((intRemaining / 100) \ intOnesTime + 1)
             End If
         End If
         swcFishing.Stop()
@@ -655,7 +650,7 @@ Public Class Form1
             btnFishhook.Image = bmpFishhook(1)
             lblTsuribari.Visible = False
         End If
-        PutDisp(CInt(intFishing * 1000 * intOnesTime))
+        PutDisp(intFishing * 1000 * intOnesTime)
         My.Computer.Audio.Play(My.Resources.SoundFishingHook, AudioPlayMode.Background)
     End Sub
 #End Region
