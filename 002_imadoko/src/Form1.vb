@@ -15,7 +15,7 @@ Public Class Form1
                 vals(ncnt) = "0"
             Next
         End If
-        brwMap.Url = New Uri("http://maps.example/sealclockserch/index.php?mapno=" & vals(0) & "&x=" & vals(1) & "&y=" & vals(2) & "")
+        brwMap.Url = New Uri("http://maps.example/sealclockserch/index.php?mapno=" & vals(0) & "&x=" & vals(1) & "&y=" & vals(2))
     End Sub
 
     Private Sub llblImadoko_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblImadoko.LinkClicked
