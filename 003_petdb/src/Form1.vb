@@ -112,8 +112,6 @@ Public Class Form1
 
         Dim buffer As Graphics = Graphics.FromImage(mainBuffer)
 
-        Dim X As Integer = 0
-
         For L = 0 To 4
             buffer.DrawImage(bmpTabImage(L), 12 + bmpTabImage(L).Width * L, 85)
         Next
@@ -163,7 +161,7 @@ Public Class Form1
     ''' </summary>
     Private Sub DrawLoopImage()
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
 
         hasFromId.Clear()
         hasToId.Clear()
@@ -196,19 +194,19 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             Dim reader As SQLiteDataReader = cmd.ExecuteReader()
 
             ' データの格納
             While reader.Read()
                 lstPetFrom.Items.Add(reader.Item("PET_NAME"))
                 hasFromId.Add(reader.Item("PET_NAME"), reader.Item("PET_ID"))
-                int = int + 1
+                intRowCount = intRowCount + 1
             End While
 
             ' With no previous forms, a single entry mapped to ID 0 lets the user return to the
             ' start state.
-            If int = 0 Then
+            If intRowCount = 0 Then
                 lstPetFrom.Items.Add("クリア")
                 hasFromId.Add("クリア", 0)
             End If
@@ -231,14 +229,14 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             reader = cmd.ExecuteReader()
 
             ' データの格納
             While reader.Read()
                 ' If several rows match, the last name wins; with none, the label stays empty.
                 lblPetNow.Text = reader.Item("PET_NAME")
-                int = int + 1
+                intRowCount = intRowCount + 1
             End While
             reader.Close()
             
@@ -273,14 +271,14 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             reader = cmd.ExecuteReader()
 
             ' データの格納
             While reader.Read()
                 lstPetTo.Items.Add(reader.Item("PET_NAME"))
                 hasToId.Add(reader.Item("PET_NAME"), reader.Item("PET_ID"))
-                int = int + 1
+                intRowCount = intRowCount + 1
             End While
             reader.Close()
 
@@ -578,7 +576,7 @@ Public Class Form1
         Dim strRareName As String = ""
         Dim strComNameList As String = ""
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
 
         Try
             ' コネクションからコマンド作成
@@ -601,7 +599,7 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             Dim reader As SQLiteDataReader = cmd.ExecuteReader()
 
             ' データの格納
@@ -640,7 +638,7 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             reader = cmd.ExecuteReader()
 
             ' データの格納
@@ -668,7 +666,7 @@ Public Class Form1
         Dim p As Point = MousePosition
         Dim p2 As Point = MyBase.PointToClient(p)
 
-        Dim blnHand As Object = False
+        Dim blnHand As Boolean = False
 
         ' Same tab rectangles as PetInfo_Click; keep both in step with TabDraw.
         If p2.X >= 12 + bmpTabImage(0).Width * 0 And p2.Y >= 85 And p2.X <= 12 + bmpTabImage(0).Width * 1 And p2.Y <= 85 + bmpTabImage(0).Height Then
@@ -693,7 +691,7 @@ Public Class Form1
     Private Function CreateScrollHTMLTable() As String
         Dim strRet As String = ""
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
         strRet += "<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.01 Transitional//EN'>" & vbCrLf
         strRet += "<html>" & vbCrLf
         strRet += "<head>" & vbCrLf
@@ -740,7 +738,7 @@ Public Class Form1
             ' データの格納
             While reader.Read()
                 ' The separator goes between entries only, never before the first.
-                If int <> 0 Then
+                If intRowCount <> 0 Then
                     strRet += "<hr />" & vbCrLf
                 End If
                 strRet += "<table width='100%'>" & vbCrLf
@@ -755,7 +753,7 @@ Public Class Form1
                 strRet += "      筋力" & reader.Item("POWER") & "　"
                 strRet += "      感覚" & reader.Item("FEELING") & "　"
                 strRet += "      名声" & reader.Item("CELEBRITY") & "　"
-                strRet += "      スキルレベル" & reader.Item("SKILL_LEVEL") & ""
+                strRet += "      スキルレベル" & reader.Item("SKILL_LEVEL")
                 strRet += "    </td>" & vbCrLf
 
                 strRet += "  </tr>" & vbCrLf
@@ -784,7 +782,7 @@ Public Class Form1
                 strRet += "  </tr>" & vbCrLf
 
                 strRet += "</table>" & vbCrLf
-                int = int + 1
+                intRowCount = intRowCount + 1
             End While
             reader.Close()
 
@@ -801,7 +799,7 @@ Public Class Form1
     Private Function CreateScrollHTMLTableItemList(ByVal strItemID As String, ByVal strUserLevel As String) As String
         Dim strRet As String = ""
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
         Try
             ' コネクションからコマンド作成
             cmd = conn.CreateCommand()
@@ -824,7 +822,7 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             Dim reader As SQLiteDataReader = cmd.ExecuteReader()
 
             ' データの格納
@@ -849,7 +847,7 @@ Public Class Form1
     Private Function CreateScrollHTMLTableMonsterList(ByVal strItemID As String, ByVal strUserLevel As String) As String
         Dim strRet As String = ""
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
         Try
             ' コネクションからコマンド作成
             cmd = conn.CreateCommand()
@@ -867,7 +865,7 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             Dim reader As SQLiteDataReader = cmd.ExecuteReader()
 
             ' データの格納
@@ -892,7 +890,7 @@ Public Class Form1
     Private Function CreateSuccessHTMLTable() As String
         Dim strRet As String = ""
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
         strRet += "<!DOCTYPE HTML PUBLIC '-//W3C//DTD HTML 4.01 Transitional//EN'>" & vbCrLf
         strRet += "<html>" & vbCrLf
         strRet += "<head>" & vbCrLf
@@ -925,7 +923,7 @@ Public Class Form1
 
             ' データの格納
             While reader.Read()
-                If int <> 0 Then
+                If intRowCount <> 0 Then
                     strRet += "<hr />" & vbCrLf
                 End If
                 strRet += "<table width='100%'>" & vbCrLf
@@ -944,7 +942,7 @@ Public Class Form1
                 ' The item rows for this example go inside the same outer table as its header row.
                 strRet += CreateSuccessHTMLTableItemList(reader.Item("SUCCESS_SEQ"))
                 strRet += "</table>" & vbCrLf
-                int = int + 1
+                intRowCount = intRowCount + 1
             End While
             reader.Close()
 
@@ -961,7 +959,7 @@ Public Class Form1
     Private Function CreateSuccessHTMLTableItemList(ByVal strSuccessSeq As String) As String
         Dim strRet As String = ""
         Dim cmd As New SQLiteCommand
-        Dim int As Integer = 0
+        Dim intRowCount As Integer = 0
         Try
             ' コネクションからコマンド作成
             cmd = conn.CreateCommand()
@@ -984,7 +982,7 @@ Public Class Form1
             cmd.CommandText = strSQL
 
             '' SQL実行
-            int = 0
+            intRowCount = 0
             Dim reader As SQLiteDataReader = cmd.ExecuteReader()
 
             ' データの格納
@@ -992,12 +990,12 @@ Public Class Form1
             While reader.Read()
                 ' Five item cells per row: the 6th and 11th items start new rows, so 7 items give
                 ' rows of 5 and 2. With no items, an empty row is still emitted.
-                If int Mod 5 = 0 And int <> 0 Then
+                If intRowCount Mod 5 = 0 And intRowCount <> 0 Then
                     strRet += "  </tr>" & vbCrLf
                     strRet += "  <tr>" & vbCrLf
                 End If
                 strRet += "    <td width='20%' class='sellcolor1' nowrap>" & reader.Item("ITEM_NAME") & "</td>" & vbCrLf
-                int = int + 1
+                intRowCount = intRowCount + 1
             End While
             strRet += "  </tr>" & vbCrLf
             reader.Close()
